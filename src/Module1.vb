@@ -1,5 +1,21 @@
 Module Module1
 
+    Sub Main()
+        'This sub populates the qualifiers and the SKU's, then reads orders from
+        'standard input, one a line as Qualifier,SKU, and writes each line back
+        'with whether it is a shipped order and whether its SKU is matched.
+        Dim strLine As String
+        Dim arrFields() As String
+        PopulateArrQualifiers()
+        PopulateArrSkus()
+        strLine = Console.ReadLine()
+        Do While strLine IsNot Nothing
+            arrFields = (strLine & ",").Split(","c)
+            Console.WriteLine(strLine & "," & IsShipSend(arrFields(0)) & "," & IsMatchedSku(arrFields(1)))
+            strLine = Console.ReadLine()
+        Loop
+    End Sub
+
     Public Function IsShipSend(ByVal strQualifier) As Boolean
         'This function checks an input Qualifier against those associated with
         'shipped pharmacy orders.
@@ -41,6 +57,18 @@ Module Module1
 
     Private arrSkus() As String
     Private lngSkus As Long
+    Public Function PopulateArrSkus()
+        'This function populates the array of SKU's for the drugs normally
+        'dispensed, from the file Skus.txt in the program's own folder.
+        Dim arrLines() As String
+        Dim intLoopCounter As Integer
+        arrLines = File.ReadAllLines(Path.Combine(AppContext.BaseDirectory, "Skus.txt"))
+        lngSkus = arrLines.Length
+        ReDim arrSkus(lngSkus)
+        For intLoopCounter = 1 To lngSkus
+            arrSkus(intLoopCounter) = arrLines(intLoopCounter - 1)
+        Next
+    End Function
 
     Public Function IsMatchedSku(ByVal strSku As String) As Boolean
         'This function checks an input SKU against the drugs normally dispensed.
