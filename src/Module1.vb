@@ -10,6 +10,7 @@ Module Module1
         PopulateArrSkus()
         strLine = Console.ReadLine()
         Do While strLine IsNot Nothing
+            'The added comma gives a line without a SKU an empty one.
             arrFields = (strLine & ",").Split(","c)
             Console.WriteLine(strLine & "," & IsShipSend(arrFields(0)) & "," & IsMatchedSku(arrFields(1)))
             strLine = Console.ReadLine()
